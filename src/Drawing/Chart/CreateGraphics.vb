@@ -262,15 +262,15 @@ Public Module CreateGraphics
     ''' <param name="gr"></param>
     ''' <remarks></remarks>
     Private Sub DrawBorder(ByVal Info As DrawInfo, ByRef gr As System.Drawing.Graphics)
-        ' inset and outset swap DimGray and White between the top/left and bottom/right edges. The
+        ' Insert and Raised swap DimGray and White between the top/left and bottom/right edges. The
         ' far edges use Width-1 and Height-1 to stay inside the image.
         Select Case Info.BorderStyle.Style
-            Case Drawing.Format.Border.BorderStyle.inset
+            Case Drawing.Format.Border.BorderStyle.Insert
                 gr.DrawLine(System.Drawing.Pens.DimGray, 0, 0, Info.Width, 0)
                 gr.DrawLine(System.Drawing.Pens.DimGray, 0, 0, 0, Info.Height)
                 gr.DrawLine(System.Drawing.Pens.White, Info.Width - 1, 0, Info.Width - 1, Info.Height)
                 gr.DrawLine(System.Drawing.Pens.White, 0, Info.Height - 1, Info.Width, Info.Height - 1)
-            Case Drawing.Format.Border.BorderStyle.outset
+            Case Drawing.Format.Border.BorderStyle.Raised
                 gr.DrawLine(System.Drawing.Pens.White, 0, 0, Info.Width, 0)
                 gr.DrawLine(System.Drawing.Pens.White, 0, 0, 0, Info.Height)
                 gr.DrawLine(System.Drawing.Pens.DimGray, Info.Width - 1, 0, Info.Width - 1, Info.Height)
@@ -358,7 +358,7 @@ Public Module CreateGraphics
 
                         cnt += 1
                     Next
-                Case Drawing.Style.Chart.GalleryType.Bar2D
+                Case Drawing.Style.Chart.GalleryType.Istogram
 
                     ' Bar charts list one entry per series, using the series colour and name.
                     For Each pts As Common.Controls.Chart.PointCollection In Info.Series

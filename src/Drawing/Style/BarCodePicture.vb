@@ -5,7 +5,7 @@ Public Module BarCodePicture
     ''' <summary>
     ''' ExpandableObjectConverter lets a property grid expand the margins in place.
     ''' </summary>
-    <ComponentModel.TypeConverter(GetType(ComponentModel.ExpandableObjectConverter))> _
+    <System.ComponentModel.TypeConverter(GetType(System.ComponentModel.ExpandableObjectConverter))> _
     Public Class MarginStyle
         ''' <summary>
         ''' Raised after every change, so the owner can redraw the barcode picture.
@@ -22,7 +22,7 @@ Public Module BarCodePicture
             Return m_Top.ToString & ";" & m_Bottom.ToString & ";" & m_Left.ToString & ";" & m_Right.ToString
         End Function
 
-        <ComponentModel.Description("Margine tutti.")> _
+        <System.ComponentModel.Description("Margine tutti.")> _
         Public Property All() As Single
             Get
                 ' -1 means the margins differ. If all four really are -1, the result looks the
@@ -44,7 +44,7 @@ Public Module BarCodePicture
             End Set
         End Property
 
-        <ComponentModel.Description("Margine superiore.")> _
+        <System.ComponentModel.Description("Margine superiore.")> _
         Public Property Top() As Single
             Get
                 Return m_Top
@@ -55,7 +55,7 @@ Public Module BarCodePicture
             End Set
         End Property
 
-        <ComponentModel.Description("Margine inferiore.")> _
+        <System.ComponentModel.Description("Margine inferiore.")> _
         Public Property Bottom() As Single
             Get
                 Return m_Bottom
@@ -66,7 +66,7 @@ Public Module BarCodePicture
             End Set
         End Property
 
-        <ComponentModel.Description("Margine sinistro.")> _
+        <System.ComponentModel.Description("Margine sinistro.")> _
         Public Property Left() As Single
             Get
                 Return m_Left
@@ -77,7 +77,7 @@ Public Module BarCodePicture
             End Set
         End Property
 
-        <ComponentModel.Description("Margine destro.")> _
+        <System.ComponentModel.Description("Margine destro.")> _
         Public Property Right() As Single
             Get
                 Return m_Right
@@ -93,7 +93,7 @@ Public Module BarCodePicture
     ''' <summary>
     ''' Same pattern as MarginStyle: every setter raises Refresh.
     ''' </summary>
-    <ComponentModel.TypeConverter(GetType(ComponentModel.ExpandableObjectConverter))> _
+    <System.ComponentModel.TypeConverter(GetType(System.ComponentModel.ExpandableObjectConverter))> _
     Public Class HeaderStyle
         Event Refresh()
 
@@ -156,7 +156,7 @@ Public Module BarCodePicture
     ''' Footer has no text of its own, only font, color and visibility, and every setter raises
     ''' Refresh.
     ''' </summary>
-    <ComponentModel.TypeConverter(GetType(ComponentModel.ExpandableObjectConverter))> _
+    <System.ComponentModel.TypeConverter(GetType(System.ComponentModel.ExpandableObjectConverter))> _
     Public Class FooterStyle
         Event Refresh()
         Private m_font As New Font("verdana", 8, FontStyle.Bold)

@@ -17,7 +17,7 @@ Public Function ZipFolder(ByVal source As DirectoryInfo) As Boolean
     Dim fbd As New FolderBrowserDialog
     With fbd
         .Description = "Selezionare la destinazione"
-        .RootFolder = Environment.SpecialFolder.Desktop
+        .RootFolder = System.Environment.SpecialFolder.Desktop
         .ShowNewFolderButton = True
         If .ShowDialog = DialogResult.OK Then
             Return ZipFolder(source, _
