@@ -43,7 +43,7 @@ Public Module Dialog
 
     Function InputFileToByte(ByVal HtmlInputFile As Web.UI.HtmlControls.HtmlInputFile) As Byte()
         Dim bmpBytes() As Byte
-        ReDim bmpBytes(HtmlInputFile.PostedFile.ContentLength)
+        ReDim bmpBytes(HtmlInputFile.PostedFile.ContentLength - 1)
         HtmlInputFile.PostedFile.InputStream.Read(bmpBytes, 0, HtmlInputFile.PostedFile.ContentLength)
         Return bmpBytes
     End Function
@@ -54,7 +54,7 @@ Public Module Dialog
     Function BitmapToBytes(ByVal bmp As Bitmap, ByVal format As ImageFormat) As Byte()
         Dim stream As MemoryStream = New MemoryStream()
         bmp.Save(stream, format)
-        BitmapToBytes = stream.GetBuffer()
+        BitmapToBytes = stream.ToArray()
         bmp.Dispose()
         stream.Close()
     End Function
