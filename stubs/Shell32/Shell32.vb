@@ -103,28 +103,25 @@ Namespace Shell32
                         End If
                     Next
                 End Using
-            ElseIf IsZip Then
+                Return
+            End If
+            ' A file is copied under its name; a folder, with all it holds, under its own name.
+            Dim sourcePath As String = source.Path.TrimEnd("/"c)
+            Dim name As String = Path.GetFileName(sourcePath)
+            Dim files As String() = {sourcePath}
+            If Not File.Exists(sourcePath) Then files = Directory.GetFiles(sourcePath, "*", SearchOption.AllDirectories)
+            If IsZip Then
                 Using zip As ZipArchive = ZipFile.Open(m_Path, ZipArchiveMode.Update)
-                    Dim name As String = Path.GetFileName(source.Path.TrimEnd("/"c))
-                    If File.Exists(source.Path) Then
-                        zip.CreateEntryFromFile(source.Path, name)
-                    Else
-                        For Each file As String In Directory.GetFiles(source.Path, "*", SearchOption.AllDirectories)
-                            zip.CreateEntryFromFile(file, name & "/" & file.Substring(source.Path.TrimEnd("/"c).Length + 1))
-                        Next
-                    End If
+                    For Each copied As String In files
+                        zip.CreateEntryFromFile(copied, name & copied.Substring(sourcePath.Length))
+                    Next
                 End Using
             Else
-                Dim target As String = Path.Combine(m_Path, Path.GetFileName(source.Path.TrimEnd("/"c)))
-                If File.Exists(source.Path) Then
-                    File.Copy(source.Path, target, True)
-                Else
-                    For Each file As String In Directory.GetFiles(source.Path, "*", SearchOption.AllDirectories)
-                        Dim copy As String = Path.Combine(target, file.Substring(source.Path.TrimEnd("/"c).Length + 1))
-                        Directory.CreateDirectory(Path.GetDirectoryName(copy))
-                        System.IO.File.Copy(file, copy, True)
-                    Next
-                End If
+                For Each copied As String In files
+                    Dim target As String = Path.Combine(m_Path, name & copied.Substring(sourcePath.Length))
+                    Directory.CreateDirectory(Path.GetDirectoryName(target))
+                    File.Copy(copied, target, True)
+                Next
             End If
         End Sub
 
