@@ -89,6 +89,16 @@ Public Class ChartTests
         Assert.Equal(Color.White.ToArgb(), At(bmp, 0, 150))
         ' Without a legend the pie is centred.
         Assert.Equal(Color.Blue.ToArgb(), At(bmp, 200, data.Font.GetHeight + 10 + d / 6))
+
+        ' Solid draws the configured border; None draws none at all.
+        data.BorderStyle.Color = Color.Yellow
+        data.BorderStyle.Style = Border.BorderStyle.Solid
+        Assert.Equal(Color.Yellow.ToArgb(), At(Draw(data, False), 1, 150))
+        data.BorderStyle.Style = Border.BorderStyle.None
+        bmp = Draw(data, False)
+        For Each edge As Integer In {0, 1}
+            Assert.DoesNotContain(At(bmp, edge, 150), {Color.Yellow.ToArgb(), Color.DimGray.ToArgb(), Color.White.ToArgb()})
+        Next
     End Sub
 
     <Fact>

@@ -227,18 +227,35 @@ Public Class IOTests
         Assert.Equal({"a.txt", "b.txt", "c.txt"}, sorted.Select(Function(f) f.Name))
         Array.Sort(sorted, New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.FileName, True))
         Assert.Equal({"c.txt", "b.txt", "a.txt"}, sorted.Select(Function(f) f.Name))
-        Array.Sort(sorted, New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.Length))
-        Assert.Equal({"a.txt", "b.txt", "c.txt"}, sorted.Select(Function(f) f.Name))
-        Dim byDate As New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.LastWriteTime)
-        Dim byDateDesc As New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.LastWriteTime, True)
-        Assert.Equal(-Math.Sign(byDate.Compare(files(0), files(1))), Math.Sign(byDateDesc.Compare(files(0), files(1))))
+        ' a.txt is the smallest and oldest file, c.txt the largest and newest.
+        For Each by As CompareFileInfoEntries.CompareByOptions In {CompareFileInfoEntries.CompareByOptions.Length, CompareFileInfoEntries.CompareByOptions.LastWriteTime}
+            Array.Sort(sorted, New CompareFileInfoEntries(by))
+            Assert.Equal({"a.txt", "b.txt", "c.txt"}, sorted.Select(Function(f) f.Name))
+            Array.Sort(sorted, New CompareFileInfoEntries(by, True))
+            Assert.Equal({"c.txt", "b.txt", "a.txt"}, sorted.Select(Function(f) f.Name))
+        Next
+        ' Sizes more than 2 GiB apart: a sparse file of 3 GiB against a.txt.
+        Using big As New FileStream(Path.Combine(folder, "big"), FileMode.Create)
+            big.SetLength(3L * 1024 * 1024 * 1024)
+        End Using
+        Assert.True(New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.Length).Compare(New FileInfo(Path.Combine(folder, "big")), files(2)) > 0)
+        System.IO.File.Delete(Path.Combine(folder, "big"))
 
-        Dim folders As DirectoryInfo() = New DirectoryInfo(folder).GetDirectories()
         System.IO.File.WriteAllText(Path.Combine(folder, "dc.txt", "f"), "")
+        For Each name As String In {"da.txt", "db.txt", "dc.txt"}
+            System.IO.Directory.SetLastWriteTime(Path.Combine(folder, name), New Date(2020, 1, Asc(name(1)) - 90))
+        Next
+        Dim folders As DirectoryInfo() = New DirectoryInfo(folder).GetDirectories()
         Array.Sort(folders, New CompareDirectoryInfoEntries(CompareDirectoryInfoEntries.CompareByOptions.Name, True))
         Assert.Equal({"dc.txt", "db.txt", "da.txt"}, folders.Select(Function(d) d.Name))
         Array.Sort(folders, New CompareDirectoryInfoEntries(CompareDirectoryInfoEntries.CompareByOptions.FilesLength))
         Assert.Equal("dc.txt", folders.Last().Name)
+        Array.Sort(folders, New CompareDirectoryInfoEntries(CompareDirectoryInfoEntries.CompareByOptions.FilesLength, True))
+        Assert.Equal("dc.txt", folders.First().Name)
+        Array.Sort(folders, New CompareDirectoryInfoEntries(CompareDirectoryInfoEntries.CompareByOptions.LastWriteTime))
+        Assert.Equal({"da.txt", "db.txt", "dc.txt"}, folders.Select(Function(d) d.Name))
+        Array.Sort(folders, New CompareDirectoryInfoEntries(CompareDirectoryInfoEntries.CompareByOptions.LastWriteTime, True))
+        Assert.Equal({"dc.txt", "db.txt", "da.txt"}, folders.Select(Function(d) d.Name))
     End Sub
 
     <Fact>

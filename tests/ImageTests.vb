@@ -51,7 +51,13 @@ Public Class ImageTests
         Dim flipped As Bitmap = Dialog.Flip(Sample(), Dialog.FlipType.XY)
         Assert.Equal(Color.Blue.ToArgb(), flipped.GetPixel(0, 1).ToArgb())
 
-        Assert.Equal(New Size(2, 4), Dialog.Rotate_Angle(Sample(), 90).Size)
+        ' A quarter turn counterclockwise of an odd-sized picture swaps its size exactly and puts
+        ' the top left corner at the bottom left.
+        Dim odd As New Bitmap(5, 3)
+        odd.SetPixel(0, 0, Color.Red)
+        Dim angled As Bitmap = CType(Dialog.Rotate_Angle(odd, 90), Bitmap)
+        Assert.Equal(New Size(3, 5), angled.Size)
+        Assert.Equal(Color.Red.ToArgb(), angled.GetPixel(0, 4).ToArgb())
         Assert.Equal(New Size(8, 4), Dialog.Scale(Sample(), 2).Size)
         Assert.Equal(New Size(4, 2), Dialog.Scale(Sample(), 0).Size)
         Assert.Equal(New Size(10, 3), Dialog.Resize(Sample(), 10, 3).Size)

@@ -70,14 +70,18 @@ Public Class CompareDirectoryInfoEntries
                 End If
             Case CompareByOptions.LastWriteTime
                 If m_desc Then
-                    _res = DateTime.Compare(_directoryInfo1.LastWriteTime, _directoryInfo2.LastWriteTime)
-                Else
                     _res = DateTime.Compare(_directoryInfo2.LastWriteTime, _directoryInfo1.LastWriteTime)
+                Else
+                    _res = DateTime.Compare(_directoryInfo1.LastWriteTime, _directoryInfo2.LastWriteTime)
                 End If
             Case CompareByOptions.FilesLength
                 ' Counts only files directly inside each folder and reads the disk on every
-                ' comparison. m_desc has no effect here. 3 files against 5 gives -2.
-                _res = _directoryInfo1.GetFiles().Length - _directoryInfo2.GetFiles().Length
+                ' comparison. 3 files against 5 gives -2, or 2 when descending.
+                If m_desc Then
+                    _res = _directoryInfo2.GetFiles().Length - _directoryInfo1.GetFiles().Length
+                Else
+                    _res = _directoryInfo1.GetFiles().Length - _directoryInfo2.GetFiles().Length
+                End If
         End Select
 
         Return _res

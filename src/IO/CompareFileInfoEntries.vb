@@ -70,14 +70,18 @@ Public Class CompareFileInfoEntries
                 End If
             Case CompareByOptions.LastWriteTime
                 If m_desc Then
-                    _res = DateTime.Compare(_fileInfo1.LastWriteTime, _fileInfo2.LastWriteTime)
-                Else
                     _res = DateTime.Compare(_fileInfo2.LastWriteTime, _fileInfo1.LastWriteTime)
+                Else
+                    _res = DateTime.Compare(_fileInfo1.LastWriteTime, _fileInfo2.LastWriteTime)
                 End If
             Case CompareByOptions.Length
-                ' The Long difference of the sizes is converted to Integer, so 100 and 40 bytes
-                ' give 60. m_desc has no effect in this mode.
-                _res = CInt(_fileInfo1.Length - _fileInfo2.Length)
+                ' The Long sizes are compared, not subtracted, so sizes more than 2 GiB apart
+                ' don't overflow. 100 and 40 bytes give 1.
+                If m_desc Then
+                    _res = _fileInfo2.Length.CompareTo(_fileInfo1.Length)
+                Else
+                    _res = _fileInfo1.Length.CompareTo(_fileInfo2.Length)
+                End If
         End Select
 
         Return _res

@@ -275,9 +275,8 @@ Public Module CreateGraphics
                 gr.DrawLine(System.Drawing.Pens.White, 0, 0, 0, Info.Height)
                 gr.DrawLine(System.Drawing.Pens.DimGray, Info.Width - 1, 0, Info.Width - 1, Info.Height)
                 gr.DrawLine(System.Drawing.Pens.DimGray, 0, Info.Height - 1, Info.Width, Info.Height - 1)
-            ' Only this case uses the configured colour, width and dash style; values not listed
-            ' draw no border.
-            Case Drawing.Format.Border.BorderStyle.None
+            ' Only this case uses the configured colour, width and dash style; None draws no border.
+            Case Drawing.Format.Border.BorderStyle.Solid
                 Dim pen As Pen
                 pen = New Pen(Info.BorderStyle.Color, Info.BorderStyle.Width)
                 pen.DashStyle = Info.BorderStyle.LineStyle

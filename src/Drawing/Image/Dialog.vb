@@ -100,12 +100,12 @@ Public Module Dialog
         ' Study the bounding box.
         Dim wid As Single = bm.Width
         Dim hgt As Single = bm.Height
-        ' Point holds integers, so each corner is rounded to whole pixels at every step.
-        Dim corners(3) As System.Drawing.Point
-        corners(0) = New System.Drawing.Point(0, 0)
-        corners(1) = New System.Drawing.Point(wid, 0)
-        corners(2) = New System.Drawing.Point(0, hgt)
-        corners(3) = New System.Drawing.Point(wid, hgt)
+        ' PointF keeps the half-pixel centre of an odd width or height.
+        Dim corners(3) As System.Drawing.PointF
+        corners(0) = New System.Drawing.PointF(0, 0)
+        corners(1) = New System.Drawing.PointF(wid, 0)
+        corners(2) = New System.Drawing.PointF(0, hgt)
+        corners(3) = New System.Drawing.PointF(wid, hgt)
 
         ' Translate to center the bounding box at the origin.
         Dim cx As Single = wid / 2
