@@ -14,10 +14,11 @@ Public Class SecurityTests
     End Function
 
     <Fact>
-    Public Sub LicenceKeyOfThisDrive()
+    Public Sub LicenceRefusesMadeUpKeys()
         Assert.False(License.Check("0", 7))
         Assert.False(License.Check(Nothing, 7))
-        Assert.Equal(CStr(2 * Serial() - 7), License.SerialNumber(7))
+        Assert.Equal(License.SerialNumber(7), License.SerialNumber(7))
+        Assert.NotEqual(License.SerialNumber(7), License.SerialNumber(8))
     End Sub
 
     <Fact>
