@@ -216,11 +216,15 @@ Public Class IOTests
     Public Sub ComparersSortFilesAndFolders()
         Dim folder As String = NewFolder()
         Dim files As New List(Of FileInfo)
+        ' Each file has a folder beside it, named "d" and the file's name, with the same date.
         For Each name As String In {"b.txt", "c.txt", "a.txt"}
+            Dim written As New Date(2020, 1, Asc(name(0)) - 90)
             System.IO.File.WriteAllText(Path.Combine(folder, name), New String("x"c, Asc(name(0)) - 90))
-            System.IO.File.SetLastWriteTime(Path.Combine(folder, name), New Date(2020, 1, Asc(name(0)) - 90))
+            System.IO.File.SetLastWriteTime(Path.Combine(folder, name), written)
             files.Add(New FileInfo(Path.Combine(folder, name)))
             System.IO.Directory.CreateDirectory(Path.Combine(folder, "d" & name))
+            If name = "c.txt" Then System.IO.File.WriteAllText(Path.Combine(folder, "dc.txt", "f"), "")
+            System.IO.Directory.SetLastWriteTime(Path.Combine(folder, "d" & name), written)
         Next
         Dim sorted As FileInfo() = files.ToArray()
         Array.Sort(sorted, New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.FileName))
@@ -241,10 +245,6 @@ Public Class IOTests
         Assert.True(New CompareFileInfoEntries(CompareFileInfoEntries.CompareByOptions.Length).Compare(New FileInfo(Path.Combine(folder, "big")), files(2)) > 0)
         System.IO.File.Delete(Path.Combine(folder, "big"))
 
-        System.IO.File.WriteAllText(Path.Combine(folder, "dc.txt", "f"), "")
-        For Each name As String In {"da.txt", "db.txt", "dc.txt"}
-            System.IO.Directory.SetLastWriteTime(Path.Combine(folder, name), New Date(2020, 1, Asc(name(1)) - 90))
-        Next
         Dim folders As DirectoryInfo() = New DirectoryInfo(folder).GetDirectories()
         Array.Sort(folders, New CompareDirectoryInfoEntries(CompareDirectoryInfoEntries.CompareByOptions.Name, True))
         Assert.Equal({"dc.txt", "db.txt", "da.txt"}, folders.Select(Function(d) d.Name))
