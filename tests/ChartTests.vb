@@ -135,6 +135,13 @@ Public Class ChartTests
     End Sub
 
     <Fact>
+    Public Sub ZeroValuesDrawOnlyTheLegend()
+        For Each pie3D As Boolean In {False, True}
+            AssertLegend(Draw(Info(0, 0, 0), pie3D), 202)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub HlsDarkensAndLightens()
         Dim hls As New HLS_RGB(Color.FromArgb(200, 255, 0, 0))
         hls.DarkenColor(0.8)

@@ -19,6 +19,8 @@ Public Class CommonTests
         ' Name: the 1st, 3rd and 4th consonant of four or more; vowels after fewer than three.
         Assert.Equal("GFR", cf("Rossi", "Gianfranco", New Date(1985, 3, 7), "M").Substring(3, 3))
         Assert.Equal("GUO", cf("Rossi", "Ugo", New Date(1985, 3, 7), "M").Substring(3, 3))
+        ' An accented vowel counts as the plain vowel.
+        Assert.StartsWith("NOENCL", cf("Noè", "Nicolò", New Date(1985, 3, 7), "M"))
         ' Birth: year, month letter, day plus 40 for women.
         Assert.Equal("85C47", cf("Bianchi", "Maria", New Date(1985, 3, 7), "F").Substring(6, 5))
         Assert.Equal("99T31", cf("Bianchi", "Mario", New Date(1999, 12, 31), "m").Substring(6, 5))
@@ -27,6 +29,7 @@ Public Class CommonTests
     <Fact>
     Public Sub FiscalCodeCheck()
         Assert.True(FiscalCodeBox.Utility.Check("RSSMRA80A01H501U"))
+        Assert.True(FiscalCodeBox.Utility.Check("rssmra80a01h501u"))
         Assert.False(FiscalCodeBox.Utility.Check("RSSMRA80A01H501V"))
         Assert.False(FiscalCodeBox.Utility.Check("RSSMRA8XA01H501U"))
         Assert.False(FiscalCodeBox.Utility.Check("RSSMRA80A01H501"))
@@ -136,7 +139,7 @@ Public Class CommonTests
     <Fact>
     Public Sub DeleteSubStringRemovesTheFirstMatch()
         Assert.Equal("abcdXY", [String].DeleteSubString("abXYcdXY", "XY"))
-        Assert.Equal("", [String].DeleteSubString("abc", "XY"))
+        Assert.Equal("abc", [String].DeleteSubString("abc", "XY"))
     End Sub
 
     <Fact>

@@ -46,6 +46,8 @@ Public Class SecurityTests
     Public Sub FlashCallXml()
         Assert.Equal("<invoke name='play' returntype='xml'><arguments><string>1</string><string>a</string></arguments></invoke>",
                      fenlaVio.Flash.Utility.GetCallFunctionXMLFormat("play", 1, "a"))
+        Assert.Equal("<invoke name='a&amp;b' returntype='xml'><arguments><string>&lt;x&gt; l&apos;a</string></arguments></invoke>",
+                     fenlaVio.Flash.Utility.GetCallFunctionXMLFormat("a&b", "<x> l'a"))
     End Sub
 
     <Fact>

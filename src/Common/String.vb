@@ -7,7 +7,7 @@ Public Module [String]
     Public Function DeleteSubString(ByVal OriginalString As String, ByVal SubString As String) As String
         Dim iStart As Long
         iStart = InStr(OriginalString, SubString)
-        If iStart = 0 Then Return String.Empty
+        If iStart = 0 Then Return OriginalString
         Dim iEnd As Long
         iEnd = iStart + Len(SubString)
         Mid(OriginalString, CInt(iStart)) = Mid(OriginalString, CInt(iEnd))

@@ -53,7 +53,10 @@ Public Module RegisteredFile
                 _fileType = _registryFile.GetValue("")
                 ' With no default value, no file type is named, so there is no icon key to look
                 ' up.
-                If IsNothing(_fileType) Then Continue For
+                If IsNothing(_fileType) Then
+                    _registryFile.Close()
+                    Continue For
+                End If
                 ' Prepariamo le chiavi della ricerca delle icone
                 _iconString = _fileType.ToString + "\\DefaultIcon"
 

@@ -3,11 +3,11 @@ Public Module Utility
     Public Function [GetCallFunctionXMLFormat](ByVal NameFunction As String, ByVal ParamArray Arguments As Object()) As String
         Try
             Dim _sRetVal As String = String.Empty
-            _sRetVal = "<invoke name='" + NameFunction + "' returntype='xml'>"
+            _sRetVal = "<invoke name='" + System.Security.SecurityElement.Escape(NameFunction) + "' returntype='xml'>"
             _sRetVal += "<arguments>"
 
             For Each aval As Object In Arguments
-                _sRetVal &= "<string>" & aval & "</string>"
+                _sRetVal &= "<string>" & System.Security.SecurityElement.Escape(CStr(aval)) & "</string>"
             Next
 
             _sRetVal += "</arguments>"

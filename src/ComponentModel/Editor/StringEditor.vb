@@ -35,6 +35,7 @@ Public Class StringEditor
             If wfve.ShowDialog(frm) = DialogResult.OK Then
                 value = frm.txtText.Text
             End If
+            frm.Dispose()
 
             ' Return the new value.
             Return value

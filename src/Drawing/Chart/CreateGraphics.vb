@@ -39,6 +39,8 @@ Public Module CreateGraphics
                 For Each vPoint As Common.Controls.Chart.Point In Info.Series(0)
                     cntTotal += vPoint.Y
                 Next
+                ' When every Y is zero, each slice gets a zero sweep instead of 0 / 0.
+                If cntTotal = 0 Then cntTotal = 1
 
                 ' The diameter is the height left after the title line and the top and bottom
                 ' margins, so the circle fits the height. For example, height 300, title 20 and
@@ -66,6 +68,13 @@ Public Module CreateGraphics
                     ' give a total of 4 and sweeps of 90, 90 and 180 degrees.
                     SweepAngle = (360 * pt.Y) / cntTotal
                     gr.FillPie(New SolidBrush(pt.Color), centerPie.X, centerPie.Y, widthPie, heightpie, StartAngle, SweepAngle)
+                    StartAngle += SweepAngle
+                Next
+
+                ' The labels follow all the slices, so no later slice paints over a long label.
+                StartAngle = 0
+                For Each pt As Common.Controls.Chart.Point In Info.Series(0)
+                    SweepAngle = (360 * pt.Y) / cntTotal
                     DrawLabelPie(Info, pt, centerPie, widthPie, heightpie, StartAngle, SweepAngle, gr)
                     StartAngle += SweepAngle
                 Next
@@ -107,6 +116,8 @@ Public Module CreateGraphics
                 For Each vPoint As Common.Controls.Chart.Point In Info.Series(0)
                     cntTotal += vPoint.Y
                 Next
+                ' When every Y is zero, each slice gets a zero sweep instead of 0 / 0.
+                If cntTotal = 0 Then cntTotal = 1
 
                 ' With a legend the ellipse takes half the width between the margins, e.g. 500
                 ' wide with margins 20 and 20 gives 230. The height also loses Depth and a fixed
@@ -156,9 +167,11 @@ Public Module CreateGraphics
                     hls.DarkenColor(0.8)
                     ' Depth+1 outlines, raised one pixel at a time in the colour darkened by 0.8,
                     ' build the side wall.
+                    Dim wallPen As New Pen(hls.Color)
                     For i As Integer = 0 To Info.DrawStyle.PieStyle.Depth
-                        gr.DrawPie(New Pen(hls.Color), centerPie.X, centerPie.Y + Info.DrawStyle.PieStyle.Depth - i, widthPie, heightpie, StartAngle, SweepAngle)
+                        gr.DrawPie(wallPen, centerPie.X, centerPie.Y + Info.DrawStyle.PieStyle.Depth - i, widthPie, heightpie, StartAngle, SweepAngle)
                     Next
+                    wallPen.Dispose()
 
                 Next
                 'disegna pie 3D
@@ -172,9 +185,11 @@ Public Module CreateGraphics
                     hls.DarkenColor(0.8)
                     ' Same stepping as the pass above, but with arcs only, so the rim is drawn
                     ' without radial edges.
+                    Dim wallPen As New Pen(hls.Color)
                     For i As Integer = 0 To Info.DrawStyle.PieStyle.Depth
-                        gr.DrawArc(New Pen(hls.Color), centerPie.X, centerPie.Y + Info.DrawStyle.PieStyle.Depth - i, widthPie, heightpie, StartAngle, SweepAngle)
+                        gr.DrawArc(wallPen, centerPie.X, centerPie.Y + Info.DrawStyle.PieStyle.Depth - i, widthPie, heightpie, StartAngle, SweepAngle)
                     Next
+                    wallPen.Dispose()
 
                 Next
 
@@ -232,6 +247,7 @@ Public Module CreateGraphics
                 hlscolor_right.Color, _
                 Info.BackStyle.LinearGradientMode)
             gr.FillRectangle(lgBrush, rect)
+            lgBrush.Dispose()
 
         End If
     End Sub

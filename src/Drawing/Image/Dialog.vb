@@ -43,8 +43,8 @@ Public Module Dialog
 
     Function InputFileToByte(ByVal HtmlInputFile As Web.UI.HtmlControls.HtmlInputFile) As Byte()
         Dim bmpBytes() As Byte
-        ReDim bmpBytes(HtmlInputFile.PostedFile.ContentLength - 1)
-        HtmlInputFile.PostedFile.InputStream.Read(bmpBytes, 0, HtmlInputFile.PostedFile.ContentLength)
+        ' ReadBytes reads until it has ContentLength bytes, as one Read may return fewer.
+        bmpBytes = New BinaryReader(HtmlInputFile.PostedFile.InputStream).ReadBytes(HtmlInputFile.PostedFile.ContentLength)
         Return bmpBytes
     End Function
 
@@ -151,6 +151,8 @@ Public Module Dialog
         ' Draw the result onto the output Bitmap.
         ReDim Preserve corners(2)
         gr.DrawImage(bm, corners)
+        gr.Dispose()
+        bm.Dispose()
 
         ' Return the result.
         Return new_bm
@@ -175,6 +177,8 @@ Public Module Dialog
 
             ' Draw the result onto the output Bitmap.
             gr.DrawImage(orig_bm, 0, 0, new_bm.Width + 1, new_bm.Height + 1)
+            gr.Dispose()
+            orig_bm.Dispose()
 
             ' Return the result.
             Return new_bm
@@ -203,6 +207,8 @@ Public Module Dialog
 
             ' Draw the result onto the output Bitmap.
             gr.DrawImage(orig_bm, 0, 0, new_bm.Width + 1, new_bm.Height + 1)
+            gr.Dispose()
+            orig_bm.Dispose()
 
             ' Return the result.
             Return new_bm

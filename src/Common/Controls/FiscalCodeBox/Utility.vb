@@ -86,10 +86,9 @@ Uscita:
 
         ControlChar = String.Empty
         ' For a 15-character input ControlChar stays empty while GetControlChar returns a letter,
-        ' so the result is False. The comparison is case-sensitive, and GetControlChar always
-        ' returns an uppercase letter, so a lowercase final letter never matches.
+        ' so the result is False. The final letter is uppercased, as GetControlChar's letter is.
         If Len(CF) = 16 Then
-            ControlChar = Right(CF, 1)
+            ControlChar = UCase(Right(CF, 1))
         End If
 
         CurrentControlChar = GetControlChar(CF)
@@ -141,7 +140,8 @@ Uscita:
         If stringa = "" Then
             S = ""
         Else
-            stringa = UCase(stringa)
+            ' FormD splits an accented vowel into the vowel and its accent, so È counts as E.
+            stringa = UCase(stringa).Normalize(System.Text.NormalizationForm.FormD)
             For N = 1 To Len(stringa)
                 L = Mid(stringa, N, 1)
                 If InStr(1, "AEIOU", L) Then
@@ -202,7 +202,8 @@ Uscita:
         Dim I, M, L As Short
         Dim N As String = ""
 
-        Nome = UCase(Nome)
+        ' FormD splits an accented vowel into the vowel and its accent, so Ò counts as O.
+        Nome = UCase(Nome).Normalize(System.Text.NormalizationForm.FormD)
 
         M = Len(Nome)
         L = 0
@@ -211,9 +212,9 @@ Uscita:
         'Ex: M' Se il nome è scomposto in NOME1 e NOME2 allora ritorna NOME1+NOME2 Ex: GIOVANNI PAOLO
         For I = 1 To M
             C = Mid(Nome, I, 1)
-            ' Only vowels and these separators are skipped. Any other character, digits and
-            ' accented letters included, is counted as a consonant.
-            If InStr(1, "AEIOU'-,;:.\/_ ", C) Then
+            ' Only vowels, these separators and the grave and acute accents are skipped. Any other
+            ' character, digits included, is counted as a consonant.
+            If InStr(1, "AEIOU'-,;:.\/_ " & ChrW(&H300) & ChrW(&H301), C) Then
             Else
                 N = N & C
                 L = L + 1

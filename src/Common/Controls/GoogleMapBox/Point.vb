@@ -12,7 +12,7 @@ Namespace Common.Controls.GoogleMapBox
         Private m_Index As Integer = -1
         Private m_X As Double = 0.0
         Private m_Y As Double = 0.0
-        Private m_Caption As String = -1
+        Private m_Caption As String = String.Empty
 #End Region
 
 #Region " Constructors "

@@ -10,8 +10,8 @@ Namespace Common.Controls.IvaBox
 
             Dim strCheck, x, y As Integer
             ' codice di verifica
-            ' verifica lunghezza PIVA
-            If Len(PIVA) = 11 Then
+            ' verifica lunghezza PIVA, di sole cifre
+            If Len(PIVA) = 11 AndAlso PIVA Like "###########" Then
                 ' inizializza codice verifica
                 strCheck = 0
                 ' somma le cifre degli indici dispari
@@ -35,7 +35,7 @@ Namespace Common.Controls.IvaBox
                     CheckPIVA = True
                 End If
             Else
-                ' lunghezza stringa insufficiente/eccessiva
+                ' lunghezza stringa insufficiente/eccessiva o caratteri non numerici
                 CheckPIVA = False
             End If
 

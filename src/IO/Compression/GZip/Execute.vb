@@ -52,6 +52,7 @@ Public Module Execute
         _buffer = New Byte(CInt(_infile.Length) - 1) {}
 
         _infile.Read(_buffer, 0, _buffer.Length)
+        _infile.Close()
 
         ' The output name swaps the extension, so "report.txt" becomes "report.zip".
         ' FileMode.Create overwrites an existing file, and the content is a single GZip stream.
@@ -62,7 +63,6 @@ Public Module Execute
 
         _zipStream.Write(_buffer, 0, _buffer.Length)
 
-        _infile.Close()
         ' Closing the GZip stream writes the final compressed block, so it must happen before
         ' _outFile.Close or the output is cut short.
         _zipStream.Close()
@@ -119,23 +119,27 @@ Public Module Execute
 
         Dim _bytesRead As Integer
 
-        Do While True
-            ' Read may return fewer than 100 bytes, so only _bytesRead bytes are copied each time.
-            _bytesRead = _zipStream.Read(_buffer, 0, _data)
+        ' Finally closes the source even when corrupt input makes Read throw.
+        Try
+            Do While True
+                ' Read may return fewer than 100 bytes, so only _bytesRead bytes are copied each time.
+                _bytesRead = _zipStream.Read(_buffer, 0, _data)
 
-            ' A return of 0 marks the end of the compressed data.
-            If _bytesRead = 0 Then Exit Do
+                ' A return of 0 marks the end of the compressed data.
+                If _bytesRead = 0 Then Exit Do
 
-            _uncompressed.Write(_buffer, 0, _bytesRead)
-        Loop
+                _uncompressed.Write(_buffer, 0, _bytesRead)
+            Loop
+        Finally
+            _zipStream.Close()
+            _infile.Close()
+        End Try
 
         ' The destination is created only after the whole stream has been decompressed, so corrupt
         ' input throws before any existing file is overwritten.
         _outFile = New FileStream(destination.FullName, FileMode.Create)
         _uncompressed.WriteTo(_outFile)
 
-        _infile.Close()
-        _zipStream.Close()
         _outFile.Close()
         _uncompressed.Close()
     End Sub
