@@ -24,7 +24,7 @@ Namespace Security
             Try
                 Dim nome As String = My.User.Name
                 Dim nomeBreak As String() = nome.Split(New Char() {Chr(92)})
-                Name = CType(nomeBreak(nomeBreak.Length - 1), String)
+                Name = nomeBreak(nomeBreak.Length - 1)
                 Name = Name.ToUpper
             Catch ex As Exception
                 Name = ""

@@ -117,7 +117,7 @@ Public Module Dialog
         Next i
 
         ' Rotate.
-        Dim theta As Single = Single.Parse(CStr(angle)) * Math.PI / 180.0
+        Dim theta As Single = angle * Math.PI / 180.0
         Dim sin_theta As Single = Math.Sin(theta)
         Dim cos_theta As Single = Math.Cos(theta)
         Dim X As Single

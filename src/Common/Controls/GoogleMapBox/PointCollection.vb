@@ -77,15 +77,11 @@ Namespace Common.Controls.GoogleMapBox
                 m_Points.Remove(index + 1)
             End If
 
-            Dim n As Single = 0
+            Dim n As Integer = 0
             Dim point As Point
             ' Renumber from 0 so the points after the removed one shift down by one.
             For Each point In m_Points
-#Disable Warning BC42016 ' Conversione implicita da "Single" a "Integer".
-#Disable Warning BC42016 ' Conversione implicita da "Single" a "Integer".
                 point.Index = n
-#Enable Warning BC42016 ' Conversione implicita da "Single" a "Integer".
-#Enable Warning BC42016 ' Conversione implicita da "Single" a "Integer".
                 n += 1
             Next
             ' While Clear runs, Refresh is suppressed so listeners get one event at the end, not
