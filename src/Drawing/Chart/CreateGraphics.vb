@@ -141,7 +141,6 @@ Public Module CreateGraphics
                 Dim SweepAngle As Single
 
                 'disegna pie
-                StartAngle = 360
                 ' One HLS_RGB is reused; its Color is reset from each point before darkening, so
                 ' darkening never accumulates.
                 Dim hls As New HLS_RGB

@@ -10,9 +10,7 @@ Public Module Utility
         Dim C As String
         Dim N As Integer
 
-        Dim cComp As String, cNome As String, cAnno As String, cMese As String, cGiorno As String, cResto As String, cCheck As String
         Dim bControllo As Boolean
-        Dim nGiorno As Integer
         bControllo = True
 
         ' In VB, Nothing compares equal to "", so a null code is rejected here too.
@@ -20,14 +18,6 @@ Public Module Utility
             bControllo = False
             GoTo Uscita
         End If
-
-        cComp = Microsoft.VisualBasic.Left(CF, 3)
-        cNome = Microsoft.VisualBasic.Mid(CF, 4, 3)
-        cAnno = Microsoft.VisualBasic.Mid(CF, 7, 2)
-        cMese = Microsoft.VisualBasic.Mid(CF, 9, 1)
-        cGiorno = Microsoft.VisualBasic.Mid(CF, 10, 2)
-        cResto = Microsoft.VisualBasic.Mid(CF, 12, 4)
-        cCheck = Microsoft.VisualBasic.Mid(CF, 16, 1)
 
 
         ' Mid returns "" past the end of the string, and "" fails both the digit test and the
@@ -589,7 +579,6 @@ Uscita:
         Dim cCognome As String = String.Empty
         Dim cNome As String = String.Empty
         Dim cAnno As String = String.Empty
-        Dim cComuneCatastale As String = String.Empty
 
         citycode = UCase(citycode)
 
