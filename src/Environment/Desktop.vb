@@ -12,13 +12,13 @@ Public Module Desktop
     Public Sub ToggleDesktop(Optional ByVal frm As System.Windows.Forms.Form = Nothing)
         ' ToggleDesktop goes through Shell32 COM interop and minimizes or restores all windows,
         ' this application's forms included.
-        Dim _ToggleDesktop As Shell32.ShellClass
+        Dim _shell As Shell32.ShellClass
 
         ' Creo l'oggetto ShellClass
-        _ToggleDesktop = New Shell32.ShellClass
+        _shell = New Shell32.ShellClass
 
         ' Eseguo l'azione
-        _ToggleDesktop.ToggleDesktop()
+        _shell.ToggleDesktop()
 
         ' Ristabilisco le dimensioni della finestra
         If Not IsNothing(frm) Then

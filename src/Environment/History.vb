@@ -56,16 +56,16 @@ Public Class History
     ''' <param name="item_parent">Elemento parent.</param>
     ''' <remarks></remarks>
     Private Sub Load(ByVal path As String, ByVal item_parent As TreeNode)
-        Dim _dir_preferiti As System.IO.DirectoryInfo
+        Dim _dir_cronologia As System.IO.DirectoryInfo
         Dim _item As TreeNode
         Dim _url As String
 
         ' Creo l'oggetto DirectoryInfo
-        _dir_preferiti = New System.IO.DirectoryInfo(path)
+        _dir_cronologia = New System.IO.DirectoryInfo(path)
 
         ' Subfolders are walked before the .url files of the same folder. Any IO error while
         ' enumerating propagates out of the constructor.
-        With _dir_preferiti
+        With _dir_cronologia
             ' Ciclo sulle cartelle
             For Each _sub As System.IO.DirectoryInfo In .GetDirectories
                 ' Creo l'elemento

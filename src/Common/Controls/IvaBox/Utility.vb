@@ -8,15 +8,15 @@ Namespace Common.Controls.IvaBox
 
         Public Function CheckPIVA(ByVal PIVA As String) As Boolean
 
-            Dim strCheck, x, y As Integer
+            Dim checkSum, x, y As Integer
             ' codice di verifica
             ' verifica lunghezza PIVA, di sole cifre
             If Len(PIVA) = 11 AndAlso PIVA Like "###########" Then
                 ' inizializza codice verifica
-                strCheck = 0
+                checkSum = 0
                 ' somma le cifre degli indici dispari
                 For x = 1 To 10 Step 2
-                    strCheck += Asc(Mid(PIVA, x, 1)) - Asc("0")
+                    checkSum += Asc(Mid(PIVA, x, 1)) - Asc("0")
                 Next x
                 ' moltiplica le cifre degli indici pari per 2
                 ' quindi ne calcola la somma separata
@@ -25,11 +25,11 @@ Namespace Common.Controls.IvaBox
                     ' Subtracting 9 gives the digit sum of the doubled value, e.g. 7 doubles to
                     ' 14, counted as 5.
                     If y > 9 Then y -= 9
-                    strCheck += y
+                    checkSum += y
                 Next x
                 ' The last digit must bring the sum to a multiple of 10, e.g. a sum of 37 needs 3
                 ' and a sum of 30 needs 0.
-                If ((10 - (strCheck Mod 10)) Mod 10) <> (Asc(Mid(PIVA, 11, 1)) - Asc("0")) Then
+                If ((10 - (checkSum Mod 10)) Mod 10) <> (Asc(Mid(PIVA, 11, 1)) - Asc("0")) Then
                     CheckPIVA = False
                 Else
                     CheckPIVA = True

@@ -108,13 +108,13 @@ Public Module Execute
         Dim _outFile As System.IO.FileStream
         Dim _zipStream As GZipStream
         Dim _uncompressed As MemoryStream
-        Const _data As Integer = 100
+        Const _bufferSize As Integer = 100
 
         _infile = New FileStream(source.FullName, FileMode.Open, FileAccess.Read, FileShare.Read)
         ' leaveOpen True keeps _infile open after the GZip stream closes, so it is closed
         ' separately below.
         _zipStream = New GZipStream(_infile, CompressionMode.Decompress, True)
-        _buffer = New Byte(_data - 1) {}
+        _buffer = New Byte(_bufferSize - 1) {}
         _uncompressed = New MemoryStream()
 
         Dim _bytesRead As Integer
@@ -123,7 +123,7 @@ Public Module Execute
         Try
             Do While True
                 ' Read may return fewer than 100 bytes, so only _bytesRead bytes are copied each time.
-                _bytesRead = _zipStream.Read(_buffer, 0, _data)
+                _bytesRead = _zipStream.Read(_buffer, 0, _bufferSize)
 
                 ' A return of 0 marks the end of the compressed data.
                 If _bytesRead = 0 Then Exit Do

@@ -141,11 +141,11 @@ Public Sub UnZip(ByVal source As FileInfo, ByVal destination As DirectoryInfo)
     'Use shell32 To do the work For us.
     Dim ns As New Shell(), _
         zip As Folder = ns.NameSpace(source.FullName), _
-        unzip100 As Folder = ns.NameSpace(destination.FullName), _
+        destinationFolder As Folder = ns.NameSpace(destination.FullName), _
         zipItems As FolderItems = zip.Items()
 
     'Copy files from zip to destination folder.
-    unzip100.CopyHere(zipItems, 4)
+    destinationFolder.CopyHere(zipItems, 4)
 
 End Sub
 
